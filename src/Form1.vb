@@ -7,17 +7,22 @@ Public Class Form1
     Private Function getHTML(ByVal Address As String) As String
 
         Dim request As WebRequest = WebRequest.Create(Address)
-        Dim response As WebResponse = request.GetResponse()
-        Dim dataStream As New IO.StreamReader(response.GetResponseStream())
-        Dim reponseFromServer As Object = dataStream.ReadToEnd()
-        dataStream.Close()
-        Return reponseFromServer
+        Using response As WebResponse = request.GetResponse()
+            Dim dataStream As New IO.StreamReader(response.GetResponseStream())
+            Dim reponseFromServer As Object = dataStream.ReadToEnd()
+            dataStream.Close()
+            Return reponseFromServer
+        End Using
 
     End Function
 
     Private Sub Form1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
 
-        outData.Text = getHTML(baseURL.Text)
+        Try
+            outData.Text = getHTML(baseURL.Text)
+        Catch ex As WebException
+            ' No connection yet: monitoring asks again.
+        End Try
 
     End Sub
 
@@ -41,9 +46,14 @@ Public Class Form1
             baseURL.Text = baseURL.Text + Uri.EscapeDataString(username.Text)
             baseURL.Text = baseURL.Text + "&password="
             baseURL.Text = baseURL.Text + Uri.EscapeDataString(password.Text)
-            outData.Text = getHTML(baseURL.Text)
+            Try
+                outData.Text = getHTML(baseURL.Text)
+            Catch ex As WebException
+                ' No answer: this poll is no update, the next one asks again.
+                Exit Sub
+            End Try
 
-            If outData.Text = 1 Then
+            If Val(outData.Text) = 1 Then
                 Me.NotifyIcon1.BalloonTipTitle = "DraneZo Live Chat - beAlert - New chat request"
                 Me.NotifyIcon1.BalloonTipText = vbCrLf & _
                                            "You have a new live chat request waiting." & vbCrLf & "Please open the DraneZo console to answer"

@@ -23,6 +23,16 @@ Public Class FormTests
         Loop
     End Sub
 
+    ' Sends the program's requests to another port for one action; nothing listens on port 1.
+    Private Shared Sub Through(ByVal port As Integer, ByVal action As Action)
+        Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:" & port)
+        Try
+            action()
+        Finally
+            Net.WebRequest.DefaultWebProxy = New Net.WebProxy("http://127.0.0.1:18080")
+        End Try
+    End Sub
+
     Private Shared Function StartMonitoring(ByVal user As String, ByVal password As String) As Form1
         Dim form As New Form1()
         form.Show()
@@ -39,6 +49,15 @@ Public Class FormTests
             Assert.Equal("DraneZo beAlert - v0.4", form.Text)
             Assert.True(form.username.Visible And form.password.Visible And form.controlButton.Visible)
             Assert.Equal("403", form.outData.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Start_OpensWithNoConnection()
+        Using form As New Form1()
+            Through(1, Sub() form.Show())
+            Assert.True(form.Visible)
+            Assert.Equal("", form.outData.Text)
         End Using
     End Sub
 
@@ -69,6 +88,30 @@ Public Class FormTests
             Assert.Equal("DraneZo Live Chat - beAlert - New chat request", form.NotifyIcon1.BalloonTipTitle)
             Assert.Equal("2", form.TS02.Text)
             Assert.NotEqual("00:00:00", form.ToolStripStatusLabel2.Text)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub Polling_KeepsMonitoringWhenTheServerFails()
+        Using form = StartMonitoring("alice", "p&ss word")
+            Through(1, Sub() Raise(form.timeGet, "OnTick", EventArgs.Empty))
+            Assert.Equal("0", form.TS02.Text)
+            Assert.Equal("00:00:00", form.ToolStripStatusLabel2.Text)
+            Dim page As New Net.HttpListener()
+            page.Prefixes.Add("http://+:18081/")
+            page.Start()
+            page.BeginGetContext(Sub(result)
+                                     Dim context = page.EndGetContext(result)
+                                     Dim bytes = Text.Encoding.UTF8.GetBytes("<html><body>Service unavailable</body></html>")
+                                     context.Response.OutputStream.Write(bytes, 0, bytes.Length)
+                                     context.Response.Close()
+                                 End Sub, Nothing)
+            Through(18081, Sub() Raise(form.timeGet, "OnTick", EventArgs.Empty))
+            page.Close()
+            Assert.Equal("", form.NotifyIcon1.BalloonTipTitle)
+            Raise(form.timeGet, "OnTick", EventArgs.Empty)
+            Assert.Equal("0", form.outData.Text)
+            Assert.Equal("1", form.OnOff.Text)
         End Using
     End Sub
 

@@ -26,7 +26,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub TextBox2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles outData.TextChanged
+    Private Sub outData_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles outData.TextChanged
 
     End Sub
 
@@ -34,7 +34,7 @@ Public Class Form1
         outData.Text = getHTML(baseURL.Text)
     End Sub
 
-    Private Sub TextBox1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles baseURL.TextChanged
+    Private Sub baseURL_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles baseURL.TextChanged
     End Sub
 
     Private Sub timeGet_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles timeGet.Tick
@@ -96,7 +96,7 @@ Public Class Form1
 
     End Sub
 
-    Private Sub Button1_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles controlButton.Click
+    Private Sub controlButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles controlButton.Click
 
         If OnOff.Text = 1 Then
             controlButton.Text = "Start Monitoring"

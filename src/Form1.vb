@@ -9,9 +9,9 @@ Public Class Form1
         Dim request As WebRequest = WebRequest.Create(Address)
         Using response As WebResponse = request.GetResponse()
             Dim dataStream As New IO.StreamReader(response.GetResponseStream())
-            Dim reponseFromServer As Object = dataStream.ReadToEnd()
+            Dim responseFromServer As String = dataStream.ReadToEnd()
             dataStream.Close()
-            Return reponseFromServer
+            Return responseFromServer
         End Using
 
     End Function
